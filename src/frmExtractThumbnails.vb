@@ -72,6 +72,46 @@ Public Class frmExtractThumbnails
         End Try
     End Sub
 
+    Private Sub extraction_ProbingInputFile(ByVal probeCommand As String, ByVal outputTextbox As TextBox, ByVal durationLabel As Label)
+        Dim line As String
+        Dim splitArray As Array
+        Try
+            global_ProbingSuccess = False
+            Dim probeProcess As New Process
+            ' The exit is handed to extraction_ProbingExitEvent on the UI thread, so it runs
+            ' after this method has read the whole header and set global_ProbingSuccess.
+            AddHandler probeProcess.Exited, AddressOf extraction_ProbingExitEvent
+            probeProcess.SynchronizingObject = Me
+            probeProcess.StartInfo.FileName = ffmpegProbePath
+            probeProcess.StartInfo.Arguments = probeCommand
+            probeProcess.EnableRaisingEvents = True
+            probeProcess.StartInfo.CreateNoWindow = True
+            probeProcess.StartInfo.RedirectStandardError = True
+            probeProcess.StartInfo.UseShellExecute = False
+            probeProcess.Start()
+
+            ' FFprobe writes the input header to stderr. Its "  Duration: 00:01:30.50, start:
+            ' ..." line is taken apart as in extraction_StartExtraction; "N/A" leaves the length
+            ' at zero.
+            Do
+                line = probeProcess.StandardError.ReadLine()
+                If line Is Nothing Then Exit Do
+                outputTextbox.AppendText(line & vbNewLine)
+                If LCase(line).Contains("duration:") Then
+                    splitArray = Split(LCase(LTrim(line)), ", ")
+                    splitArray = Split(splitArray.GetValue(0), "duration:")
+                    TimeSpan.TryParse(Trim(splitArray.GetValue(1)), global_InputDuration)
+                    durationLabel.Text = "Duration: " & Trim(splitArray.GetValue(1))
+                    global_ProbingSuccess = True
+                End If
+            Loop
+            probeProcess.WaitForExit()
+        Catch ex As Exception
+            global_ProbingSuccess = False
+            MessageBox.Show(ex.Message, "  Probing_Main", MessageBoxButtons.OK)
+        End Try
+    End Sub
+
     Private Sub extraction_StartExtraction(ByVal extractionCommand As String, ByVal startbutton As Object, ByVal cancelbutton As Object, ByVal outputTextbox As TextBox, ByVal progressCtl As Object, ByVal elaspedTimeLabel As Label, ByVal timeLeftLabel As Control, ByVal positionLabel As Object, ByVal inputDuration As Object)
         Dim line As String
         Try
