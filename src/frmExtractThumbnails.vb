@@ -157,7 +157,9 @@ Public Class frmExtractThumbnails
             Do
                 Application.DoEvents()
                 line = streamRClass.ReadLine()
-                outputTextbox.AppendText(line & vbNewLine)
+                ' AppendText scrolls the box, which only the box's own thread may do (under Mono
+                ' another thread waits there forever), so it is invoked on that thread.
+                outputTextbox.Invoke(New Action(Of String)(AddressOf outputTextbox.AppendText), line & vbNewLine)
                 ' FFmpeg writes its input header to stderr as a line like "  Duration:
                 ' 00:01:30.50, start: 0.000000, bitrate: 1205 kb/s". The line is lowercased and
                 ' cut at the first ", ". The text after "duration:" is then parsed, giving
@@ -300,9 +302,11 @@ Public Class frmExtractThumbnails
 
 
             ' The flags checked below are set by the loop reading stderr. That loop may still be
-            ' working through buffered lines when the process exits, and the pause gives it time
-            ' to catch up.
-            Threading.Thread.Sleep(500)
+            ' working through buffered lines when the process exits, so this waits until it has
+            ' ended.
+            Do While bgExtract.IsBusy
+                Threading.Thread.Sleep(50)
+            Loop
             If extraction_WasCanceled = True Then
                 If tsMnuPlaySoundWhenFinished.Checked = True Then
                     Beep()
