@@ -599,11 +599,12 @@ Public Class frmExtractThumbnails
                     My.Computer.FileSystem.CopyFile(extraction_WatermarkImagePath, extraction_WatermarkTempPath, True)
                 End If
 
-                ' Drops the drive letter and colon and turns backslashes into forward slashes, so
-                ' "C:\tool\temp\logo.png" becomes "/tool/temp/logo.png". A colon inside the movie=
-                ' filter argument would be read as an option separator. The path is therefore left
+                ' Drops a drive letter and colon, where the path has them, and turns backslashes
+                ' into forward slashes, so "C:\tool\temp\logo.png" becomes "/tool/temp/logo.png"
+                ' and "/srv/app/temp/logo.png" stays whole. A colon inside the movie= filter
+                ' argument would be read as an option separator. A Windows path is therefore left
                 ' drive-relative and resolves against the current drive.
-                extraction_WatermarkPathToQuote = Replace(extraction_WatermarkTempPath.Substring(2), "\", "/")
+                extraction_WatermarkPathToQuote = Replace(extraction_WatermarkTempPath.Substring(If(Mid(extraction_WatermarkTempPath, 2, 1) = ":", 2, 0)), "\", "/")
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "  Selecting Watermark...", MessageBoxButtons.OK, MessageBoxIcon.Information)
