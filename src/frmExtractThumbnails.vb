@@ -75,6 +75,7 @@ Public Class frmExtractThumbnails
     Private Sub extraction_ProbingInputFile(ByVal probeCommand As String, ByVal outputTextbox As TextBox, ByVal durationLabel As Label)
         Dim line As String
         Dim splitArray As Array
+        Dim probedDuration As String
         Try
             global_ProbingSuccess = False
             Dim probeProcess As New Process
@@ -100,8 +101,9 @@ Public Class frmExtractThumbnails
                 If LCase(line).Contains("duration:") Then
                     splitArray = Split(LCase(LTrim(line)), ", ")
                     splitArray = Split(splitArray.GetValue(0), "duration:")
-                    TimeSpan.TryParse(Trim(splitArray.GetValue(1)), global_InputDuration)
-                    durationLabel.Text = "Duration: " & Trim(splitArray.GetValue(1))
+                    probedDuration = Trim(splitArray.GetValue(1))
+                    TimeSpan.TryParse(probedDuration, global_InputDuration)
+                    durationLabel.Text = "Duration: " & probedDuration
                     global_ProbingSuccess = True
                 End If
             Loop
