@@ -121,6 +121,7 @@ Public Class frmExtractThumbnails
             Dim totalPosition As Int32
             Dim streamRClass As IO.StreamReader
             extraction_FinishedCorrectly = False
+            If ffmpegProcess IsNot Nothing Then ffmpegProcess.Dispose()
             ffmpegProcess = New Process
             ' Exited is only raised because EnableRaisingEvents is set below. It runs on a
             ' thread-pool thread, not the UI thread.
@@ -134,7 +135,7 @@ Public Class frmExtractThumbnails
             ffmpegProcess.StartInfo.RedirectStandardError = True
             ffmpegProcess.StartInfo.RedirectStandardInput = True
             ffmpegProcess.StartInfo.UseShellExecute = False
-            Application.DoEvents()
+            Invoke(New MethodInvoker(AddressOf Application.DoEvents))
             ffmpegProcess.Start()
 
             streamRClass = ffmpegProcess.StandardError
@@ -149,7 +150,7 @@ Public Class frmExtractThumbnails
             Dim startTimeOffset As TimeSpan
             ' The picker's "HH:mm:ss" text gives the start offset in seconds, which is added to
             ' FFmpeg's reported time for the percentage.
-            If TimeSpan.TryParse(dtStartTime.Text, startTimeOffset) = True Then
+            If TimeSpan.TryParse(CStr(Invoke(New Func(Of String)(Function() dtStartTime.Text))), startTimeOffset) = True Then
                 ExtractionPositionOffset = startTimeOffset.TotalSeconds
             End If
 
@@ -157,158 +158,168 @@ Public Class frmExtractThumbnails
             Dim systemTicksNow As Int32 = Environment.TickCount
 
             Do
-                Application.DoEvents()
                 line = streamRClass.ReadLine()
-                ' AppendText scrolls the box, which only the box's own thread may do (under Mono
-                ' another thread waits there forever), so it is invoked on that thread.
-                outputTextbox.Invoke(New Action(Of String)(AddressOf outputTextbox.AppendText), line & vbNewLine)
-                ' FFmpeg writes its input header to stderr as a line like "  Duration:
-                ' 00:01:30.50, start: 0.000000, bitrate: 1205 kb/s". The line is lowercased and
-                ' cut at the first ", ". The text after "duration:" is then parsed, giving
-                ' "00:01:30.50".
-                If LCase(line).Contains("duration:") Then
-                    splitArray = Split(LCase(LTrim(line)), ", ")
-                    splitArray = Split(splitArray.GetValue(0), "duration:")
-                    encodingPositionS = Trim(splitArray.GetValue(1))
-                    If TimeSpan.TryParse(encodingPositionS, durationTimespan) = True Then
-                        cancelbutton.Enabled = True
-                        ' TimeSpan.ToString pads fractions to seven digits. Splitting at "0000"
-                        ' trims most of that padding for display, so "00:01:30.5000000" shows as
-                        ' "00:01:30.5".
-                        splitArray = Split(durationTimespan.ToString, "0000")
-                        tssLblInternalLength.Text = "Length: " & splitArray.GetValue(0).ToString
-                        If chkEnableTimeValues.Checked = True Then
-                            If dtStartTime.Text.ToString > durationTimespan.ToString Then
-                                MessageBox.Show("You selected to start at a duration that appears to be higher than the video duration. The extraction will most likely Fail!", "  Check your Start Time!")
-                                tssLblStatus.Text = "You selected to start at a duration that appears to be higher than the video duration!"
-                            End If
-                        End If
-                    Else
-                        ' A failed TryParse leaves the value at zero, so this branch takes the
-                        ' text apart by fixed positions. Hours sit at 0-1, minutes at 3-4, and
-                        ' seconds with fraction at 6-10, so the text must follow the hh:mm:ss.ff
-                        ' layout.
-                        If durationTimespan.TotalMilliseconds <= 0 Then
+                ' Only the reading is done on this worker thread. Each line is handled on the form's
+                ' own thread, the only one that may touch its controls, pump its messages and show
+                ' its dialogs; Invoke waits until it is done.
+                Invoke(New MethodInvoker(Sub()
+                    Application.DoEvents()
+                    outputTextbox.AppendText(line & vbNewLine)
+                    ' FFmpeg writes its input header to stderr as a line like "  Duration:
+                    ' 00:01:30.50, start: 0.000000, bitrate: 1205 kb/s". The line is lowercased and
+                    ' cut at the first ", ". The text after "duration:" is then parsed, giving
+                    ' "00:01:30.50".
+                    If LCase(line).Contains("duration:") Then
+                        splitArray = Split(LCase(LTrim(line)), ", ")
+                        splitArray = Split(splitArray.GetValue(0), "duration:")
+                        encodingPositionS = Trim(splitArray.GetValue(1))
+                        If TimeSpan.TryParse(encodingPositionS, durationTimespan) = True Then
                             cancelbutton.Enabled = True
-                            durationStartHours = Trim(encodingPositionS.Substring(0, 2))
-                            durationStartMinutes = encodingPositionS.Substring(3, 2)
-                            durationStartSeconds = encodingPositionS.Substring(6, 5)
-                            durationTimespan = New TimeSpan(durationStartHours, durationStartMinutes, durationStartSeconds)
-                            tssLblInternalLength.Text = "Length: " & durationTimespan.ToString
-                            If dtStartTime.Text.ToString > durationTimespan.ToString Then
-                                tssLblStatus.Text = "You selected to start at a duration that appears to be higher than the video duration!"
+                            ' TimeSpan.ToString pads fractions to seven digits. Splitting at "0000"
+                            ' trims most of that padding for display, so "00:01:30.5000000" shows as
+                            ' "00:01:30.5".
+                            splitArray = Split(durationTimespan.ToString, "0000")
+                            tssLblInternalLength.Text = "Length: " & splitArray.GetValue(0).ToString
+                            If chkEnableTimeValues.Checked = True Then
+                                If dtStartTime.Text.ToString > durationTimespan.ToString Then
+                                    MessageBox.Show("You selected to start at a duration that appears to be higher than the video duration. The extraction will most likely Fail!", "  Check your Start Time!")
+                                    tssLblStatus.Text = "You selected to start at a duration that appears to be higher than the video duration!"
+                                End If
                             End If
                         Else
-                            MessageBox.Show("I am not able to detect the duration of the video. Your own your own in that reguard! :)", "  Duration, No Go", MessageBoxButtons.OK)
+                            ' A failed TryParse leaves the value at zero, so this branch takes the
+                            ' text apart by fixed positions. Hours sit at 0-1, minutes at 3-4, and
+                            ' seconds with fraction at 6-10, so the text must follow the hh:mm:ss.ff
+                            ' layout.
+                            If durationTimespan.TotalMilliseconds <= 0 Then
+                                cancelbutton.Enabled = True
+                                durationStartHours = Trim(encodingPositionS.Substring(0, 2))
+                                durationStartMinutes = encodingPositionS.Substring(3, 2)
+                                durationStartSeconds = encodingPositionS.Substring(6, 5)
+                                durationTimespan = New TimeSpan(durationStartHours, durationStartMinutes, durationStartSeconds)
+                                tssLblInternalLength.Text = "Length: " & durationTimespan.ToString
+                                If dtStartTime.Text.ToString > durationTimespan.ToString Then
+                                    tssLblStatus.Text = "You selected to start at a duration that appears to be higher than the video duration!"
+                                End If
+                            Else
+                                MessageBox.Show("I am not able to detect the duration of the video. Your own your own in that reguard! :)", "  Duration, No Go", MessageBoxButtons.OK)
+                            End If
                         End If
+                        ' The bar works in whole seconds of the input.
+                        video_ExtractionDuration = Math.Round(durationTimespan.TotalSeconds)
+                        progressCtl.maximum = Math.Round(CDec(video_ExtractionDuration))
+                    ElseIf line.Contains("time=") Then
+                        ' Progress lines look like "frame=  12 fps=... time=00:00:12.34 bitrate=...".
+                        ' The text from "time=" up to the next space is split at "=" to get the
+                        ' encoded position.
+                        counter = line.IndexOf("time=")
+                        splitArray = Split(line.Substring(counter), " ")
+                        splitArray = Split(splitArray.GetValue(0), "=")
+                        If TimeSpan.TryParse(splitArray.GetValue(1).ToString, durationTimespan) Then
+                            video_ExtractionProgress = Math.Round(durationTimespan.TotalSeconds)
+                        End If
+                        ' Adds the start offset so the percentage is measured against the whole file.
+                        ' Starting at 00:00:30 with 10 s encoded in a 90 s file gives (10 + 30 - 1) /
+                        ' 90, shown as 43%.
+                        totalPosition = video_ExtractionProgress + ExtractionPositionOffset - 1
+                        positionLabel.Text = "Progress: " & Int(Val(totalPosition / video_ExtractionDuration) * 100) & "%"
+                        tssLblInternalPosition.Text = "Position: " & splitArray.GetValue(1).ToString
                     End If
-                    ' The bar works in whole seconds of the input.
-                    video_ExtractionDuration = Math.Round(durationTimespan.TotalSeconds)
-                    progressCtl.maximum = Math.Round(CDec(video_ExtractionDuration))
-                ElseIf line.Contains("time=") Then
-                    ' Progress lines look like "frame=  12 fps=... time=00:00:12.34 bitrate=...".
-                    ' The text from "time=" up to the next space is split at "=" to get the
-                    ' encoded position.
-                    counter = line.IndexOf("time=")
-                    splitArray = Split(line.Substring(counter), " ")
-                    splitArray = Split(splitArray.GetValue(0), "=")
-                    If TimeSpan.TryParse(splitArray.GetValue(1).ToString, durationTimespan) Then
-                        video_ExtractionProgress = Math.Round(durationTimespan.TotalSeconds)
+                    ' ProgressBar.Value throws when set above Maximum. A reported time past the probed
+                    ' length is therefore capped at the length, and the bar is left as it is.
+                    If Math.Round(CDec(video_ExtractionProgress)) > Math.Round(progressCtl.maximum) Then
+                        video_ExtractionProgress = Math.Round(CDec(video_ExtractionDuration))
+                    Else
+                        progressCtl.value = Math.Round(CDec(video_ExtractionProgress))
                     End If
-                    ' Adds the start offset so the percentage is measured against the whole file.
-                    ' Starting at 00:00:30 with 10 s encoded in a 90 s file gives (10 + 30 - 1) /
-                    ' 90, shown as 43%.
-                    totalPosition = video_ExtractionProgress + ExtractionPositionOffset - 1
-                    positionLabel.Text = "Progress: " & Int(Val(totalPosition / video_ExtractionDuration) * 100) & "%"
-                    tssLblInternalPosition.Text = "Position: " & splitArray.GetValue(1).ToString
-                End If
-                ' ProgressBar.Value throws when set above Maximum. A reported time past the probed
-                ' length is therefore capped at the length, and the bar is left as it is.
-                If Math.Round(CDec(video_ExtractionProgress)) > Math.Round(progressCtl.maximum) Then
-                    video_ExtractionProgress = Math.Round(CDec(video_ExtractionDuration))
-                Else
-                    progressCtl.value = Math.Round(CDec(video_ExtractionProgress))
-                End If
 
-                Dim ts As TimeSpan = TimeSpan.FromMilliseconds(Environment.TickCount - systemTicksNow)
+                    Dim ts As TimeSpan = TimeSpan.FromMilliseconds(Environment.TickCount - systemTicksNow)
 
-                ' Time left assumes a steady rate: elapsed seconds per media second, times the
-                ' media seconds still to go. After 20 s of work at 10 s of a 90 s video, that is 2
-                ' × 80 = 160 s, shown as 00:02:40. The guards keep the division away from zero
-                ' until the length and the first time= line are known.
-                If video_ExtractionDuration >= 1 AndAlso video_ExtractionProgress >= 1 Then
-                    extraction_TimeLeftAverage = ts.TotalSeconds / video_ExtractionProgress
-                    extraction_TimeLeft = TimeSpan.FromSeconds(extraction_TimeLeftAverage * (video_ExtractionDuration - video_ExtractionProgress))
+                    ' Time left assumes a steady rate: elapsed seconds per media second, times the
+                    ' media seconds still to go. After 20 s of work at 10 s of a 90 s video, that is 2
+                    ' × 80 = 160 s, shown as 00:02:40. The guards keep the division away from zero
+                    ' until the length and the first time= line are known.
+                    If video_ExtractionDuration >= 1 AndAlso video_ExtractionProgress >= 1 Then
+                        extraction_TimeLeftAverage = ts.TotalSeconds / video_ExtractionProgress
+                        extraction_TimeLeft = TimeSpan.FromSeconds(extraction_TimeLeftAverage * (video_ExtractionDuration - video_ExtractionProgress))
 
-                    elaspedTimeLabel.Text = "Time: " & String.Format("{0:00}:{1:00}:{2:00}", ts.TotalHours, ts.Minutes, ts.Seconds)
-                    timeLeftLabel.Text = "Time Left: " & String.Format("{0:00}:{1:00}:{2:00}", extraction_TimeLeft.TotalHours, extraction_TimeLeft.Minutes, extraction_TimeLeft.Seconds)
-                End If
+                        elaspedTimeLabel.Text = "Time: " & String.Format("{0:00}:{1:00}:{2:00}", ts.TotalHours, ts.Minutes, ts.Seconds)
+                        timeLeftLabel.Text = "Time Left: " & String.Format("{0:00}:{1:00}:{2:00}", extraction_TimeLeft.TotalHours, extraction_TimeLeft.Minutes, extraction_TimeLeft.Seconds)
+                    End If
 
 
-                ' Each stderr line is matched against known FFmpeg messages. The final summary
-                ' line, which holds both "video:" and "global headers:", marks a complete run. The
-                ' error messages set extraction_WasCanceled so the exit handler reports a failure
-                ' instead of success.
-                If line.Contains("video:") AndAlso line.Contains("global headers:") Then
-                    extraction_FinishedCorrectly = True
-                    extraction_WasCanceled = False
-                    extraction_FinishedCorrectly = True
-                ElseIf line.Contains("Invalid data found when processing input") Then '    x is invalid
-                    extraction_WasCanceled = True
-                    MessageBox.Show("Be sure your selecting a valid source file!", "  Invalid Data Found...", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                ElseIf line.Contains("Output file is empty") Then '             Output file is empty, nothing was encoded (check -ss n -t duration parameters if used)
-                    extraction_WasCanceled = True
-                    MessageBox.Show("You may have specified an improper starting position or length...", "  Output file is Empty!", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                ElseIf line.Contains("Lsize") Then '                            use -benchmark and -debug Lsize
-                    extraction_WasCanceled = False
-                ElseIf line.Contains("Invalid duration specification") Then '  Invalid duration specification
-                    extraction_WasCanceled = True
-                    MessageBox.Show("Looks like you set an improper start time and/or length to extract value. Make sure they do not go outside the duration of the entire video.", "  Invalid Duration Specification...", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                ElseIf line.Contains("not within the main area") Then 'watermark
-                    extraction_WasCanceled = True
-                    MessageBox.Show("The watermark/logo image looks like its bigger than the size of the video frame! Try using a smaller watermark\logo image...", "  Overlay is not within the main area...", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                ElseIf line.Contains("output file must be specified") Then
-                    extraction_WasCanceled = True
-                    extraction_FinishedCorrectly = False
-                    MessageBox.Show("Make sure you set 'Where to Save' for the path and filename for your destination images first!", "  Where to save to?", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    extraction_FinishedCorrectly = False
-                ElseIf line.Contains("could not find codec parameters") Then
-                    extraction_WasCanceled = True
-                    extraction_FinishedCorrectly = False
-                    MessageBox.Show("Be sure your selecting a valid source file!", "  Could not find Codec Parameters...", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    extraction_FinishedCorrectly = False
-                ElseIf line.Contains("does not contain any stream") Then
-                    extraction_WasCanceled = True
-                    extraction_FinishedCorrectly = False
-                    MessageBox.Show("Be sure your selecting a valid Source file! Needs to be a valid Movie/Movie file or Image File!", "  Does Not contain any stream...", MessageBoxButtons.OK, MessageBoxIcon.Information)
-                    extraction_FinishedCorrectly = False
-                End If
+                    ' Each stderr line is matched against known FFmpeg messages. The final summary
+                    ' line, which holds both "video:" and "global headers:", marks a complete run. The
+                    ' error messages set extraction_WasCanceled so the exit handler reports a failure
+                    ' instead of success.
+                    If line.Contains("video:") AndAlso line.Contains("global headers:") Then
+                        extraction_FinishedCorrectly = True
+                        extraction_WasCanceled = False
+                        extraction_FinishedCorrectly = True
+                    ElseIf line.Contains("Invalid data found when processing input") Then '    x is invalid
+                        extraction_WasCanceled = True
+                        MessageBox.Show("Be sure your selecting a valid source file!", "  Invalid Data Found...", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    ElseIf line.Contains("Output file is empty") Then '             Output file is empty, nothing was encoded (check -ss n -t duration parameters if used)
+                        extraction_WasCanceled = True
+                        MessageBox.Show("You may have specified an improper starting position or length...", "  Output file is Empty!", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    ElseIf line.Contains("Lsize") Then '                            use -benchmark and -debug Lsize
+                        extraction_WasCanceled = False
+                    ElseIf line.Contains("Invalid duration specification") Then '  Invalid duration specification
+                        extraction_WasCanceled = True
+                        MessageBox.Show("Looks like you set an improper start time and/or length to extract value. Make sure they do not go outside the duration of the entire video.", "  Invalid Duration Specification...", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    ElseIf line.Contains("not within the main area") Then 'watermark
+                        extraction_WasCanceled = True
+                        MessageBox.Show("The watermark/logo image looks like its bigger than the size of the video frame! Try using a smaller watermark\logo image...", "  Overlay is not within the main area...", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    ElseIf line.Contains("output file must be specified") Then
+                        extraction_WasCanceled = True
+                        extraction_FinishedCorrectly = False
+                        MessageBox.Show("Make sure you set 'Where to Save' for the path and filename for your destination images first!", "  Where to save to?", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        extraction_FinishedCorrectly = False
+                    ElseIf line.Contains("could not find codec parameters") Then
+                        extraction_WasCanceled = True
+                        extraction_FinishedCorrectly = False
+                        MessageBox.Show("Be sure your selecting a valid source file!", "  Could not find Codec Parameters...", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        extraction_FinishedCorrectly = False
+                    ElseIf line.Contains("does not contain any stream") Then
+                        extraction_WasCanceled = True
+                        extraction_FinishedCorrectly = False
+                        MessageBox.Show("Be sure your selecting a valid Source file! Needs to be a valid Movie/Movie file or Image File!", "  Does Not contain any stream...", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        extraction_FinishedCorrectly = False
+                    End If
 
+                End Sub))
             Loop Until streamRClass.EndOfStream
             streamRClass.Close()
         Catch ex As Exception
             extraction_FinishedCorrectly = False
-            MessageBox.Show(ex.Message, "  Encoding_Main", MessageBoxButtons.OK)
+            Invoke(New MethodInvoker(Sub() MessageBox.Show(ex.GetBaseException.Message, "  Encoding_Main", MessageBoxButtons.OK)))
+            ' Nothing reads the error stream from here on, so a child still running is stopped
+            ' rather than left to block on it.
+            If Not ffmpegProcess.HasExited Then ffmpegProcess.Kill()
         Finally
             ' Runs on success, failure and exception alike, so the controls always return to their
             ' idle state and the bar is shown full.
-            startbutton.Enabled = True
-            cancelbutton.Enabled = False
-            positionLabel.Text = "Progress: 100%"
-            progressCtl.value = progressCtl.maximum
+            Invoke(New MethodInvoker(Sub()
+                startbutton.Enabled = True
+                cancelbutton.Enabled = False
+                positionLabel.Text = "Progress: 100%"
+                progressCtl.value = progressCtl.maximum
+            End Sub))
         End Try
     End Sub
 
     Private Sub extraction_ProcessClosedEvent(ByVal sender As Object, ByVal e As EventArgs)
-        Try
-
-
-            ' The flags checked below are set by the loop reading stderr. That loop may still be
-            ' working through buffered lines when the process exits, so this waits until it has
-            ' ended.
+        ' Exited is raised on a pool thread. The flags checked below are set by the loop reading
+        ' stderr, which may still be working through buffered lines when the process exits, so
+        ' this waits there until the loop has ended and then reports on the form's own thread.
+        If InvokeRequired Then
             Do While bgExtract.IsBusy
                 Threading.Thread.Sleep(50)
             Loop
+            Invoke(New EventHandler(AddressOf extraction_ProcessClosedEvent), sender, e)
+            Exit Sub
+        End If
+        Try
             If extraction_WasCanceled = True Then
                 If tsMnuPlaySoundWhenFinished.Checked = True Then
                     Beep()
@@ -362,10 +373,6 @@ Public Class frmExtractThumbnails
     Private Sub frmExtractThumbnails_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         dtStartTime.Value = DateTime.Parse("00:00:00")
         dtStartTime.Checked = False
-        ' The extraction runs in bgExtract's DoWork and the Exited handler runs on a pool thread,
-        ' and both write to controls directly. With this check off, WinForms doesn't raise
-        ' InvalidOperationException for those cross-thread calls.
-        Form.CheckForIllegalCrossThreadCalls = False
         ' Index 3 is "Bottom Right", matching the default in extraction_WatermarkImagePosition.
         tsCmbWatermarkLocation.SelectedIndex = 3
         cmbImageResolution.SelectedIndex = 0

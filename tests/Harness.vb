@@ -27,6 +27,8 @@ Public MustInherit Class FormTest
         Form = New frmExtractThumbnails()
         Form.Show()
         Pump(Function() Form.Visible)
+        ' As under a debugger: a control touched from another thread than its own fails the test.
+        Control.CheckForIllegalCrossThreadCalls = True
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
