@@ -189,9 +189,9 @@ Public Class frmExtractThumbnails
                         Else
                             ' A failed TryParse leaves the value at zero, so this branch takes the
                             ' text apart by fixed positions. Hours sit at 0-1, minutes at 3-4, and
-                            ' seconds with fraction at 6-10, so the text must follow the hh:mm:ss.ff
-                            ' layout.
-                            If durationTimespan.TotalMilliseconds <= 0 Then
+                            ' seconds with fraction at 6-10, so only text in the hh:mm:ss.ff layout is
+                            ' taken apart; other text, such as "n/a", gets the message below.
+                            If durationTimespan.TotalMilliseconds <= 0 AndAlso encodingPositionS Like "##:##:##.##*" Then
                                 cancelbutton.Enabled = True
                                 durationStartHours = Trim(encodingPositionS.Substring(0, 2))
                                 durationStartMinutes = encodingPositionS.Substring(3, 2)
@@ -237,14 +237,16 @@ Public Class frmExtractThumbnails
 
                     ' Time left assumes a steady rate: elapsed seconds per media second, times the
                     ' media seconds still to go. After 20 s of work at 10 s of a 90 s video, that is 2
-                    ' × 80 = 160 s, shown as 00:02:40. The guards keep the division away from zero
-                    ' until the length and the first time= line are known.
+                    ' × 80 = 160 s, shown as 00:02:40. With the time values on, the media ends at the
+                    ' chosen length, or else at the end of the file less the start offset. The guards
+                    ' keep the division away from zero until the length and the first time= line are
+                    ' known.
                     If video_ExtractionDuration >= 1 AndAlso video_ExtractionProgress >= 1 Then
                         extraction_TimeLeftAverage = ts.TotalSeconds / video_ExtractionProgress
-                        extraction_TimeLeft = TimeSpan.FromSeconds(extraction_TimeLeftAverage * (video_ExtractionDuration - video_ExtractionProgress))
+                        extraction_TimeLeft = TimeSpan.FromSeconds(extraction_TimeLeftAverage * (If(chkEnableTimeValues.Checked AndAlso numExtractionDuration.Value > 0, numExtractionDuration.Value, video_ExtractionDuration - If(chkEnableTimeValues.Checked, ExtractionPositionOffset, 0)) - video_ExtractionProgress))
 
-                        elaspedTimeLabel.Text = "Time: " & String.Format("{0:00}:{1:00}:{2:00}", ts.TotalHours, ts.Minutes, ts.Seconds)
-                        timeLeftLabel.Text = "Time Left: " & String.Format("{0:00}:{1:00}:{2:00}", extraction_TimeLeft.TotalHours, extraction_TimeLeft.Minutes, extraction_TimeLeft.Seconds)
+                        elaspedTimeLabel.Text = "Time: " & String.Format("{0:00}:{1:00}:{2:00}", Int(ts.TotalHours), ts.Minutes, ts.Seconds)
+                        timeLeftLabel.Text = "Time Left: " & String.Format("{0:00}:{1:00}:{2:00}", Int(extraction_TimeLeft.TotalHours), extraction_TimeLeft.Minutes, extraction_TimeLeft.Seconds)
                     End If
 
 

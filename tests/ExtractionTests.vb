@@ -105,6 +105,17 @@ Public Class ExtractionTests
         Assert.Equal("Your request has been canceled!", Form.tssLblStatus.Text)
         Assert.True(Form.tsBtnExtractThumbnails.Enabled)
         Assert.Empty(Frames("shot*.jpg"))
+
+        ' A stream with no length in its header is still extracted, with a word that its length is unknown.
+        Dim noLength = IO.Path.Combine(Folder, "frames.mjpeg")
+        Ffmpeg("-i """ & Video & """ -t 3 -f mjpeg """ & noLength & """")
+        SelectSource(noLength)
+        Using dialogs As New Dialogs()
+            Extract()
+            Assert.Equal({"Duration, No Go"}, dialogs.Captions)
+        End Using
+        Assert.Equal("The extraction request has now ended...", Form.tssLblStatus.Text)
+        Assert.NotEmpty(Frames("shot*.jpg"))
     End Sub
 
     <Fact>
