@@ -385,10 +385,13 @@ Public Class frmExtractThumbnails
             txtVideoPath.Text = videoSource_Path
         End If
         image_PathFormatted = My.Settings.extraction_LastSelectedDestination
+        ' As when the destination was chosen, any name not ending in .jpg is encoded as PNG.
+        If image_PathFormatted <> "" AndAlso Not image_PathFormatted.ToLower.EndsWith(".jpg" & Chr(34)) Then image_EncodingFormatCode = "-c:v png "
         tsMnuDisplayAllPrompts.Checked = My.Settings.showAllMessagePrompts
         tsMnuCloseOnEscapeKey.Checked = My.Settings.escapeKeyToExitProgram
-        If IO.Directory.Exists(My.Settings.extraction_LastSelectedDestination) Then
-            image_PathAndFilename = My.Settings.extraction_LastSelectedDestination
+        ' Without its quotes and counter, the saved pattern is the chosen file name again.
+        If IO.Directory.Exists(IO.Path.GetDirectoryName(Replace(image_PathFormatted, Chr(34), ""))) Then
+            image_PathAndFilename = Replace(Replace(image_PathFormatted, Chr(34), ""), "%03d", "")
         End If
     End Sub
 
@@ -407,7 +410,9 @@ Public Class frmExtractThumbnails
         Try
 
             If tsMnuAskBeforeOverwrite.Checked Then
-                If IO.File.Exists(image_PathAndFilename) Then
+                ' The images are numbered from 001 where tsMnuSaveThumbnailFolder_Click inserts the
+                ' counter, so the first of them shows whether the name is in use.
+                If IO.File.Exists(image_PathAndFilename.Insert(image_PathAndFilename.Length - 4, "001")) Then
                     If Not MessageBox.Show("It looks like you already have a series of images named: " & My.Computer.FileSystem.GetName(image_PathAndFilename) & " . Do you want to continue anyways?", "  Image name already in use", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                         Exit Sub
                     End If

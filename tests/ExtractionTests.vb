@@ -14,6 +14,8 @@ Public Class ExtractionTests
 
         SaveTo(IO.Path.Combine(Folder, "shot.png"))
         Assert.Equal("-c:v png ", Field("image_EncodingFormatCode"))
+        Restart()
+        Assert.Equal("-c:v png ", Field("image_EncodingFormatCode"))
     End Sub
 
     <Fact>
@@ -137,14 +139,12 @@ Public Class ExtractionTests
     <Fact>
     Public Sub AskBeforeOverWritingStopsWhenTheNameIsTaken()
         SelectSource(Video)
-        Dim shot = IO.Path.Combine(Folder, "shot.jpg")
-        SaveTo(shot)
-        IO.File.WriteAllText(shot, "")
+        SaveTo(IO.Path.Combine(Folder, "shot.jpg"))
+        Extract()
         Using dialogs As New Dialogs(Dialogs.Click("No"))
             Form.tsBtnExtractThumbnails.PerformClick()
             Assert.Equal({"Image name already in use"}, dialogs.Captions)
         End Using
         Assert.False(Form.bgExtract.IsBusy)
-        Assert.Empty(Frames("shot0*.jpg"))
     End Sub
 End Class

@@ -11,7 +11,7 @@ Imports SimpleVideoToImageExtraction
 Public MustInherit Class FormTest
     Implements IDisposable
     Friend Shared ReadOnly Settings As Global.SimpleVideoToImageExtraction.My.MySettings = Global.SimpleVideoToImageExtraction.My.MySettings.Default
-    Friend ReadOnly Form As frmExtractThumbnails
+    Friend Form As frmExtractThumbnails
     Protected ReadOnly Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "svtie-" & Guid.NewGuid().ToString("N"))
     Protected ReadOnly Video As String = IO.Path.Combine(Folder, "test video.mp4")
 
@@ -29,6 +29,14 @@ Public MustInherit Class FormTest
         Pump(Function() Form.Visible)
         ' As under a debugger: a control touched from another thread than its own fails the test.
         Control.CheckForIllegalCrossThreadCalls = True
+    End Sub
+
+    ''' <summary>Closes the window and opens it again, as when the program is started anew.</summary>
+    Protected Sub Restart()
+        Form.Close()
+        Form = New frmExtractThumbnails()
+        Form.Show()
+        Pump(Function() Form.Visible)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
