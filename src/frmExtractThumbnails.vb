@@ -599,8 +599,10 @@ Public Class frmExtractThumbnails
             If addWatermark.ShowDialog = Windows.Forms.DialogResult.OK Then
                 extraction_WatermarkImagePath = addWatermark.FileName
 
+                Dim previousWatermarkImage As Image = extraction_WatermarkSelectedImage
                 extraction_WatermarkSelectedImage = Drawing.Image.FromFile(extraction_WatermarkImagePath)
                 sender.image = extraction_WatermarkSelectedImage
+                If previousWatermarkImage IsNot Nothing Then previousWatermarkImage.Dispose()
 
                 If Not My.Computer.FileSystem.DirectoryExists(Application.StartupPath & "\temp\") Then
                     My.Computer.FileSystem.CreateDirectory(Application.StartupPath & "\temp\")
@@ -854,11 +856,16 @@ Public Class frmExtractThumbnails
                     Dim newImageSize As SizeF
                     objgraphics = Graphics.FromImage(intialImage)
                     newImageSize = objgraphics.MeasureString(textToWatermark, watermarkFont)
+                    objgraphics.Dispose()
+                    intialImage.Dispose()
                     intialImage = New Bitmap(newImageSize.ToSize.Width, newImageSize.ToSize.Height)
                     objgraphics = Graphics.FromImage(intialImage)
 
                     objgraphics.DrawString(textToWatermark, watermarkFont, watermarkBrush, 0, 0)
                     intialImage.Save("c:\ffmpeg\newImg.png", System.Drawing.Imaging.ImageFormat.Png)
+                    objgraphics.Dispose()
+                    intialImage.Dispose()
+                    watermarkBrush.Dispose()
 
                 End If
             End If
