@@ -390,8 +390,9 @@ Public Class frmExtractThumbnails
         tsMnuDisplayAllPrompts.Checked = My.Settings.showAllMessagePrompts
         tsMnuCloseOnEscapeKey.Checked = My.Settings.escapeKeyToExitProgram
         ' Without its quotes and counter, the saved pattern is the chosen file name again.
-        If IO.Directory.Exists(IO.Path.GetDirectoryName(Replace(image_PathFormatted, Chr(34), ""))) Then
-            image_PathAndFilename = Replace(Replace(image_PathFormatted, Chr(34), ""), "%03d", "")
+        Dim savedPathAndFilename As String = Replace(Replace(image_PathFormatted, Chr(34), ""), "%03d", "")
+        If IO.Directory.Exists(IO.Path.GetDirectoryName(savedPathAndFilename)) Then
+            image_PathAndFilename = savedPathAndFilename
         End If
     End Sub
 
