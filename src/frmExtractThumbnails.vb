@@ -126,7 +126,7 @@ Public Class frmExtractThumbnails
             ' Exited is only raised because EnableRaisingEvents is set below. It runs on a
             ' thread-pool thread, not the UI thread.
             AddHandler ffmpegProcess.Exited, AddressOf extraction_ProcessClosedEvent
-            ffmpegProcess.StartInfo.FileName = Application.StartupPath & "\ffmpeg.exe"
+            ffmpegProcess.StartInfo.FileName = ffmpegPath
             ffmpegProcess.StartInfo.Arguments = extractionCommand
             ffmpegProcess.EnableRaisingEvents = True
             ffmpegProcess.StartInfo.CreateNoWindow = True
