@@ -403,7 +403,7 @@ Public Class frmExtractThumbnails
 
     End Sub
     Private Sub bgExtract_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgExtract.RunWorkerCompleted
-        Dim finishedCorrectly As Boolean = extraction_FinishedCorrectly
+
     End Sub
 
     Private Sub tsBtnExtractThumbnails_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsBtnExtractThumbnails.Click
@@ -526,9 +526,7 @@ Public Class frmExtractThumbnails
             ' Cleared to zero so a length from the previous source isn't carried over.
             global_InputDuration = Nothing
             Dim InputVideoProbeCommandLine As String = "-i " & videoSource_PathFormatted
-            extraction_ProbingInputFile((InputVideoProbeCommandLine), txtOutput, lblInputDuration)
-            Dim splitArray As Array
-            splitArray = Split(global_InputDuration.ToString, "0000")
+            extraction_ProbingInputFile(InputVideoProbeCommandLine, txtOutput, lblInputDuration)
             ' Caps the start-time picker at the input length.
             dtStartTime.MaxDate = DateTime.Parse(global_InputDuration.ToString)
         End If
@@ -671,9 +669,8 @@ Public Class frmExtractThumbnails
                         Dim firstDelim As Int32 = userSelectedPositionString.IndexOf(":")
                         Dim lastDelim As Int32 = userSelectedPositionString.LastIndexOf(":")
                         If firstDelim = lastDelim AndAlso Val(userSelectedPositionString.Substring(0, firstDelim)) >= 0 AndAlso Val(userSelectedPositionString.Substring(firstDelim + 1)) >= 0 Then
-                            Dim userSelectedPosition As String = userSelectedPositionString
-                            tssLblStatus.Text = "You selected the logo location to be | " & userSelectedPosition
-                            extraction_WatermarkPositionCustom = userSelectedPosition
+                            tssLblStatus.Text = "You selected the logo location to be | " & userSelectedPositionString
+                            extraction_WatermarkPositionCustom = userSelectedPositionString
                             extraction_WatermarkImagePosition = extraction_WatermarkPositionCustom
                         Else
                             tssLblStatus.Text = "You specified an invalid logo/watermark location"
@@ -750,8 +747,7 @@ Public Class frmExtractThumbnails
                             Exit Sub
                         End If
                         If Val(imageResolutionString.Substring(0, firstDelim)) > 0 AndAlso Val(imageResolutionString.Substring(firstDelim + 1)) > 0 Then 'OK
-                            Dim resolutionSelected As String = imageResolutionString
-                            imageResolutionDefaultString = resolutionSelected
+                            imageResolutionDefaultString = imageResolutionString
                             image_ResolutionCode = " -s " & imageResolutionDefaultString
                             lblImageSize.Text = "Image Size: " & imageResolutionDefaultString
 
