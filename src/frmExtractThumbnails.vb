@@ -207,7 +207,7 @@ Public Class frmExtractThumbnails
                         End If
                         ' The bar works in whole seconds of the input.
                         video_ExtractionDuration = Math.Round(durationTimespan.TotalSeconds)
-                        progressCtl.maximum = Math.Round(CDec(video_ExtractionDuration))
+                        progressCtl.maximum = video_ExtractionDuration
                     ElseIf line.Contains("time=") Then
                         ' Progress lines look like "frame=  12 fps=... time=00:00:12.34 bitrate=...".
                         ' The text from "time=" up to the next space is split at "=" to get the
@@ -227,10 +227,10 @@ Public Class frmExtractThumbnails
                     End If
                     ' ProgressBar.Value throws when set above Maximum. A reported time past the probed
                     ' length is therefore capped at the length, and the bar is left as it is.
-                    If Math.Round(CDec(video_ExtractionProgress)) > Math.Round(progressCtl.maximum) Then
-                        video_ExtractionProgress = Math.Round(CDec(video_ExtractionDuration))
+                    If video_ExtractionProgress > progressCtl.maximum Then
+                        video_ExtractionProgress = video_ExtractionDuration
                     Else
-                        progressCtl.value = Math.Round(CDec(video_ExtractionProgress))
+                        progressCtl.value = video_ExtractionProgress
                     End If
 
                     Dim ts As TimeSpan = TimeSpan.FromMilliseconds(Environment.TickCount - systemTicksNow)
