@@ -49,7 +49,7 @@ Public Class frmExtractThumbnails
     Dim extraction_WatermarkImagePosition As String = extraction_WatermarkImageBottomRightCorner 'basically the original position
     Dim global_InputDuration As TimeSpan
     Dim global_ProbingSuccess As Boolean = False
-    Dim global_Timespan As TimeSpan
+    Dim global_ExtractionLength As TimeSpan
     ''' <summary>
     ''' Reports the result of loading a source; global_ProbingSuccess decides which message is
     ''' shown.
@@ -119,7 +119,7 @@ Public Class frmExtractThumbnails
         Try
             Dim splitArray As Array
             Dim totalPosition As Int32
-            Dim streamRClass As IO.StreamReader
+            Dim standardErrorReader As IO.StreamReader
             extraction_FinishedCorrectly = False
             If ffmpegProcess IsNot Nothing Then ffmpegProcess.Dispose()
             ffmpegProcess = New Process
@@ -138,13 +138,13 @@ Public Class frmExtractThumbnails
             Invoke(New MethodInvoker(AddressOf Application.DoEvents))
             ffmpegProcess.Start()
 
-            streamRClass = ffmpegProcess.StandardError
+            standardErrorReader = ffmpegProcess.StandardError
             Dim durationStartHours As String
             Dim durationStartMinutes As String
             Dim durationStartSeconds As String
-            Dim counter As Int32 = 0
+            Dim timeIndex As Int32 = 0
             Dim durationTimespan As TimeSpan
-            Dim encodingPositionS As String
+            Dim durationText As String
 
             Dim ExtractionPositionOffset As Int32 = 0
             Dim startTimeOffset As TimeSpan
@@ -158,7 +158,7 @@ Public Class frmExtractThumbnails
             Dim systemTicksNow As Int32 = Environment.TickCount
 
             Do
-                line = streamRClass.ReadLine()
+                line = standardErrorReader.ReadLine()
                 ' Only the reading is done on this worker thread. Each line is handled on the form's
                 ' own thread, the only one that may touch its controls, pump its messages and show
                 ' its dialogs; Invoke waits until it is done.
@@ -172,8 +172,8 @@ Public Class frmExtractThumbnails
                     If LCase(line).Contains("duration:") Then
                         splitArray = Split(LCase(LTrim(line)), ", ")
                         splitArray = Split(splitArray.GetValue(0), "duration:")
-                        encodingPositionS = Trim(splitArray.GetValue(1))
-                        If TimeSpan.TryParse(encodingPositionS, durationTimespan) = True Then
+                        durationText = Trim(splitArray.GetValue(1))
+                        If TimeSpan.TryParse(durationText, durationTimespan) = True Then
                             cancelbutton.Enabled = True
                             ' TimeSpan.ToString pads fractions to seven digits. Splitting at "0000"
                             ' trims most of that padding for display, so "00:01:30.5000000" shows as
@@ -191,11 +191,11 @@ Public Class frmExtractThumbnails
                             ' text apart by fixed positions. Hours sit at 0-1, minutes at 3-4, and
                             ' seconds with fraction at 6-10, so only text in the hh:mm:ss.ff layout is
                             ' taken apart; other text, such as "n/a", gets the message below.
-                            If durationTimespan.TotalMilliseconds <= 0 AndAlso encodingPositionS Like "##:##:##.##*" Then
+                            If durationTimespan.TotalMilliseconds <= 0 AndAlso durationText Like "##:##:##.##*" Then
                                 cancelbutton.Enabled = True
-                                durationStartHours = Trim(encodingPositionS.Substring(0, 2))
-                                durationStartMinutes = encodingPositionS.Substring(3, 2)
-                                durationStartSeconds = encodingPositionS.Substring(6, 5)
+                                durationStartHours = Trim(durationText.Substring(0, 2))
+                                durationStartMinutes = durationText.Substring(3, 2)
+                                durationStartSeconds = durationText.Substring(6, 5)
                                 durationTimespan = New TimeSpan(durationStartHours, durationStartMinutes, durationStartSeconds)
                                 tssLblInternalLength.Text = "Length: " & durationTimespan.ToString
                                 If dtStartTime.Text.ToString > durationTimespan.ToString Then
@@ -212,8 +212,8 @@ Public Class frmExtractThumbnails
                         ' Progress lines look like "frame=  12 fps=... time=00:00:12.34 bitrate=...".
                         ' The text from "time=" up to the next space is split at "=" to get the
                         ' encoded position.
-                        counter = line.IndexOf("time=")
-                        splitArray = Split(line.Substring(counter), " ")
+                        timeIndex = line.IndexOf("time=")
+                        splitArray = Split(line.Substring(timeIndex), " ")
                         splitArray = Split(splitArray.GetValue(0), "=")
                         If TimeSpan.TryParse(splitArray.GetValue(1).ToString, durationTimespan) Then
                             video_ExtractionProgress = Math.Round(durationTimespan.TotalSeconds)
@@ -290,8 +290,8 @@ Public Class frmExtractThumbnails
                     End If
 
                 End Sub))
-            Loop Until streamRClass.EndOfStream
-            streamRClass.Close()
+            Loop Until standardErrorReader.EndOfStream
+            standardErrorReader.Close()
         Catch ex As Exception
             extraction_FinishedCorrectly = False
             Invoke(New MethodInvoker(Sub() MessageBox.Show(ex.GetBaseException.Message, "  Encoding_Main", MessageBoxButtons.OK)))
@@ -460,7 +460,7 @@ Public Class frmExtractThumbnails
                 Else
                     ' Whole seconds from the spinner render as hh:mm:ss, so 90 gives "00:01:30".
                     ' -t takes this as the length to extract after the -ss start.
-                    splitArrays = Split(global_Timespan.ToString, "0000")
+                    splitArrays = Split(global_ExtractionLength.ToString, "0000")
                     videoSource_ExtractionPositionCode = " -ss " & dtStartTime.Text & " -t " & splitArrays.GetValue(0)
                 End If
             End If
@@ -778,10 +778,10 @@ Public Class frmExtractThumbnails
     End Sub
 
     Private Sub numExtractionDuration_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles numExtractionDuration.ValueChanged
-        ' Zero is kept out of global_Timespan; the command builder checks the spinner for zero
-        ' itself.
+        ' Zero is kept out of global_ExtractionLength; the command builder checks the spinner for
+        ' zero itself.
         If Not sender.value = 0 Then
-            global_Timespan = TimeSpan.FromSeconds(sender.value)
+            global_ExtractionLength = TimeSpan.FromSeconds(sender.value)
         Else
             videoSource_ExtractionPositionCode = Nothing
         End If
