@@ -246,7 +246,7 @@ Public Class frmExtractThumbnails
                         extraction_TimeLeft = TimeSpan.FromSeconds(extraction_TimeLeftAverage * (If(chkEnableTimeValues.Checked AndAlso numExtractionDuration.Value > 0, numExtractionDuration.Value, video_ExtractionDuration - If(chkEnableTimeValues.Checked, ExtractionPositionOffset, 0)) - video_ExtractionProgress))
 
                         elaspedTimeLabel.Text = "Time: " & String.Format("{0:00}:{1:00}:{2:00}", Int(ts.TotalHours), ts.Minutes, ts.Seconds)
-                        timeLeftLabel.Text = "Time Left: " & String.Format("{0:00}:{1:00}:{2:00}", Int(extraction_TimeLeft.TotalHours), extraction_TimeLeft.Minutes, extraction_TimeLeft.Seconds)
+                        timeLeftLabel.Text = "Time Left: " & String.Format("{0:00}:{1:00}:{2:00}", Fix(extraction_TimeLeft.TotalHours), extraction_TimeLeft.Minutes, extraction_TimeLeft.Seconds)
                     End If
 
 

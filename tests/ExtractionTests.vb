@@ -55,6 +55,7 @@ Public Class ExtractionTests
         Dim seconds = Frames("shot*.jpg").Select(AddressOf Second).ToArray()
         Assert.InRange(seconds.Length, 3, 5)
         Assert.All(seconds, Sub(s) Assert.InRange(s, 3.7, 7.3))
+        Assert.StartsWith("Time Left: 00:", Form.lblTimeLeft.Text)
 
         For Each frame In Frames("shot*.jpg")
             IO.File.Delete(frame)
